@@ -1,0 +1,26 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports Hawk.CoreValues
+Imports Hawk.ClientValues
+Imports Hawk.Client
+
+Public Class UpdateStatus
+
+    Dim GiveUpdateMessage As New GiveUserUpdateMessage
+
+    Public Sub UpdateMystatus(ByVal Status As UserStatus)
+        MySelf.Status = Status
+        Try
+            For Each kvp As IPAddress In ConnectedPeers.Values
+                Try
+                    Dim ClientSocket As New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+                    Dim RemoteEP As New IPEndPoint(kvp, 7779)
+                    GiveUpdateMessage.Giveupdate(ClientSocket, kvp, RemoteEP)
+                Catch ex As Exception
+                End Try
+            Next
+        Catch ex As Exception
+        End Try
+
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Namespace Threading
+Public Delegate Sub ThreadFunctionDelegate()
+End Namespace

@@ -16,5 +16,7 @@ Public Class SettingsProvider
     End Sub
 
     Public Sub Save()
+        Settings.SaveTo()
+        RaiseEvent SettingsUpdated(Me, EventArgs.Empty)
     End Sub
 End Class

@@ -62,7 +62,7 @@ Public Class RecieveChatMessages
         Dim status As Boolean = False
         Dim BuddyString As String = UserInfo.UserName & "@" & UserInfo.MachineName
 
-        If UserInfo.Status <> UserStatus.Invisible Then
+        If UserInfo.Status <> UserStatus.Offline Then
             If Not ClientValues.Buddylist.ContainsKey(BuddyString) Then
                 UpdateBuddyList(UserInfo)
                 status = True

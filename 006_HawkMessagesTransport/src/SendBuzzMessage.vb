@@ -37,7 +37,7 @@ Public Class SendBuzzMessage
 
         Catch ex As Exception
 
-            HawkMsgBox("Network Error Message could not delivered to target try again", HawkMsgType.Wrong)
+            MsgBox.HawkMsgBox("Network Error Message could not delivered to target try again", HawkMsgType.Critical)
 
         End Try
 

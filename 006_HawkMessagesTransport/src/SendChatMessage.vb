@@ -35,7 +35,7 @@ Public Class SendChatMessage
 
         Catch ex As Exception
 
-            HawkMsgBox("Network Error try again", HawkMsgType.Correct)
+            MsgBox.HawkMsgBox("Network Error try again", HawkMsgType.Critical)
 
         End Try
 

@@ -42,7 +42,7 @@ Public Class SendFileInviteMessage
 
         Catch ex As Exception
 
-            HawkMsgBox("Network Error File Transfer Task could not Initiated try again", HawkMsgType.Wrong)
+            MsgBox.HawkMsgBox("Network Error File Transfer Task could not Initiated try again", HawkMsgType.Critical)
 
         End Try
 

@@ -43,7 +43,7 @@ Public Class SendFileInviteRplyMessage
             ' The error box appears only for a True reply; a failed False reply just returns
             ' False.
             If FRply = True Then
-                HawkMsgBox("Network Error could not Start File Transfer Task. Try Again", HawkMsgType.Wrong)
+                MsgBox.HawkMsgBox("Network Error could not Start File Transfer Task. Try Again", HawkMsgType.Critical)
             End If
 
 

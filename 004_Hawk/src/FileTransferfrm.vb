@@ -46,9 +46,9 @@ Public Class FileTransferfrm
 
     FTranfertype = Tranfertype
 
-    If Tranfertype = Client.FileTransfer.FileTransferType.Send Then
+    If Tranfertype = Client.FileTransfer.FileTransferType.FileSend Then
       Me.Text = "Sending File...."
-    ElseIf Tranfertype = Client.FileTransfer.FileTransferType.Receive Then
+    ElseIf Tranfertype = Client.FileTransfer.FileTransferType.FileReceive Then
       Me.Text = "Receiving File...."
       WaitingLbl.Text = "Waiting for connection to Receive File..."
     End If
@@ -178,7 +178,7 @@ Public Class FileTransferfrm
         End If
 
         If CancelPending Then
-          HawkBox.MsgBox.HawkMsgBox("File Transfer Task Cancel By User", HawkBox.HawkMsgType.Error)
+          HawkBox.MsgBox.HawkMsgBox("File Transfer Task Cancel By User", HawkBox.HawkMsgType.Critical)
           Exit While
         End If
       End While
@@ -187,7 +187,7 @@ Public Class FileTransferfrm
       netstream.Close()
       transferClient.Close()
     Catch ex As Exception
-      HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Error)
+      HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Critical)
     End Try
 
     If TransferSucces Then
@@ -277,7 +277,7 @@ Public Class FileTransferfrm
         End If
 
         If CancelPending Then
-          HawkBox.MsgBox.HawkMsgBox("File Transfer Task Cancel By User", HawkBox.HawkMsgType.Error)
+          HawkBox.MsgBox.HawkMsgBox("File Transfer Task Cancel By User", HawkBox.HawkMsgType.Critical)
           Exit While
         End If
 
@@ -289,7 +289,7 @@ Public Class FileTransferfrm
       transferClient.Close()
 
     Catch ex As Exception
-      HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Error)
+      HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Critical)
     End Try
 
     If TransferSucces Then
@@ -352,7 +352,7 @@ Public Class FileTransferfrm
   Public Sub DisposeWindow(ByVal disposing As Boolean)
 
     If (disposing) Then
-      Dim CloseAppMsgBox = Hawk.HawkBox.MsgBox.HawkMsgBox("Do you want to Cancel File Tranfser Task", HawkBox.HawkMsgType.Question)
+      Dim CloseAppMsgBox = Hawk.HawkBox.MsgBox.HawkMsgBox("Do you want to Cancel File Tranfser Task", HawkBox.HawkMsgType.YesNo)
 
       If CloseAppMsgBox = MsgBoxResult.Yes Then
 

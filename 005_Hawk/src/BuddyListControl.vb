@@ -119,7 +119,7 @@ Public Class BuddyListControl
                 GrpxWrk.DrawImage(My.Resources.online, 265, 10, 18, 18)
             Case UserStatus.Busy
                 GrpxWrk.DrawImage(My.Resources.busy, 265, 10, 18, 18)
-            Case UserStatus.RightBack
+            Case UserStatus.BeRightBack
                 GrpxWrk.DrawImage(My.Resources.rightback, 265, 10, 18, 18)
             Case UserStatus.Away
                 GrpxWrk.DrawImage(My.Resources.away, 265, 10, 18, 18)

@@ -169,7 +169,7 @@ Public Class ChatWindowFrm
                 clientStatus = My.Resources.online
             Case Client.UserStatus.Busy
                 clientStatus = My.Resources.busy
-            Case Client.UserStatus.RightBack
+            Case Client.UserStatus.BeRightBack
                 clientStatus = My.Resources.rightback
             Case Client.UserStatus.Away
                 clientStatus = My.Resources.away
@@ -208,15 +208,15 @@ Public Class ChatWindowFrm
                     End If
                 End If
             Else
-                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 BuddyList.BuddyLogOut(buddyinfo.MachineName)
             End If
         Else
             If ClientValues.MySelf.Status = Client.UserStatus.Offline Then
-                MsgBox.HawkMsgBox("You are Offline to send Message turn to Online Mode", HawkMsgType.Alerts)
+                MsgBox.HawkMsgBox("You are Offline to send Message turn to Online Mode", HawkMsgType.Exclamation)
             Else
                 If buddyinfo.Status = Client.UserStatus.Offline Then
-                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 End If
             End If
         End If
@@ -256,26 +256,26 @@ Public Class ChatWindowFrm
     Private Sub BuzzToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuzzToolStripButton.Click
         If buddyinfo.Status <> Client.UserStatus.Offline And ClientValues.MySelf.Status <> Client.UserStatus.Offline Then
             If HawkPing.HawkPing(buddyIP, buddyinfo.MachineName) Then
-                If BuzzMessage.SendBuzzMessage(buddyIP, buddyinfo.ChatEndPoint) Then
+                If BuzzMessage.SendBuzz(buddyIP, buddyinfo.ChatEndPoint) Then
                     With Me
                         .ChatText.Clear()
                         .ChatTextControl1.AddChatText("ME", "Buzz")
-                        Messages.Transport.Buzz.Buzz(Me)
+                        Messages.Transport.Buzz.BuzzMessage(Me)
                         If SettingsProvider.Current.Settings.ChatSettings.EnableLogging Then
                             History.LogHistory(CoreValue.SessionID.ToString(), Client.ClientValues.MySelf.DisplayName, buddyinfo.DisplayName, "Buzz", Date.Now)
                         End If
                     End With
                 End If
             Else
-                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 BuddyList.BuddyLogOut(buddyinfo.MachineName)
             End If
         Else
             If ClientValues.MySelf.Status = Client.UserStatus.Offline Then
-                MsgBox.HawkMsgBox("You are Offline to Buzz '" & buddyinfo.DisplayName & "' turn to Online Mode", HawkMsgType.Alerts)
+                MsgBox.HawkMsgBox("You are Offline to Buzz '" & buddyinfo.DisplayName & "' turn to Online Mode", HawkMsgType.Exclamation)
             Else
                 If buddyinfo.Status = Client.UserStatus.Offline Then
-                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 End If
             End If
         End If
@@ -290,15 +290,15 @@ Public Class ChatWindowFrm
                 ScrnShareToolStripButton.Enabled = False
                 stopsrvc.Show()
             Else
-                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 BuddyList.BuddyLogOut(buddyinfo.MachineName)
             End If
         Else
             If ClientValues.MySelf.Status = Client.UserStatus.Offline Then
-                MsgBox.HawkMsgBox("You are Offline to Share Screen with '" & buddyinfo.DisplayName & "' turn to Online Mode", HawkMsgType.Alerts)
+                MsgBox.HawkMsgBox("You are Offline to Share Screen with '" & buddyinfo.DisplayName & "' turn to Online Mode", HawkMsgType.Exclamation)
             Else
                 If buddyinfo.Status = Client.UserStatus.Offline Then
-                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.ErrorMsg)
+                    MsgBox.HawkMsgBox((buddyinfo.DisplayName & " is not Available try again later"), HawkMsgType.Critical)
                 End If
             End If
         End If

@@ -56,6 +56,10 @@ Public Class SettingFrm
         polygongeo.AddPolygon(p)
         Me.Region = New System.Drawing.Region(polygongeo)
     End Sub
+    'Remember where the form was grabbed
+    Private Sub SettingFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        mouseOffset = New Point(-e.X, -e.Y)
+    End Sub
     'Make it possible to move the form
     Private Sub SettingFrm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove, HawkSettingsTitle.MouseMove
 
@@ -423,6 +427,8 @@ Public Class SettingFrm
         SettingsProvider.Current.Settings.PersonalSettings = PersSetting
         SettingsProvider.Current.Settings.ChatSettings = ChatSetting
         SettingsProvider.Current.Settings.ConnectionSettings = ConnSetting
+        'Write them to the settings file
+        SettingsProvider.Current.Save()
     End Sub
 #End Region
 

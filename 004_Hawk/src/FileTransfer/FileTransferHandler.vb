@@ -32,7 +32,7 @@ Public Class FileTransferHandler
   Public Shared Sub ReceiveFileThread(ByVal Finfo As Client.FileTransfer.IFileInfo)
 
     Dim FTwindowname = Finfo.FileName
-    FileTransferWindow.Add(FTwindowname, New FileTransferfrm(FTwindowname, Finfo, UserInfo, Client.FileTransfer.FileTransferType.Receive))
+    FileTransferWindow.Add(FTwindowname, New FileTransferfrm(FTwindowname, Finfo, UserInfo, Client.FileTransfer.FileTransferType.FileReceive))
     Dim ftfrm = FileTransferWindow.Item(FTwindowname)
     ftfrm.Show()
     ftfrm.ReceiveFileThread(UserInfo)

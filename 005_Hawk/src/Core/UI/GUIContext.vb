@@ -178,7 +178,7 @@ Public Class GUIContext
             ' "Buzz" must match the exact text AddChatText checks before it colours the message
             ' red.
             .ChatTextControl1.AddChatText(DisplayName, "Buzz")
-            Transport.Buzz.Buzz(ChtWindow)
+            Transport.Buzz.BuzzMessage(ChtWindow)
             .TopMost = False
         End With
 
@@ -229,16 +229,16 @@ Public Class GUIContext
         Dim MessageText As String = UserName + " Sending.... " + FileName + vbCrLf + "File Size " + FileSize + vbCrLf + "Accept to Receive File "
         MsgTtle = "File Transfer Invitation"
         ' Only Yes accepts. Any other result sends a decline.
-        Dim ReplyMessageAction As DialogResult = CType(HawkBox.MsgBox.HawkMsgBox(MessageText, HawkMsgType.Action), DialogResult)
+        Dim ReplyMessageAction As DialogResult = CType(HawkBox.MsgBox.HawkMsgBox(MessageText, HawkMsgType.YesNo), DialogResult)
 
         If ReplyMessageAction = DialogResult.Yes Then
             ' The invite's SessionID is echoed back, and the sender compares it with its own
             ' CoreValue.SessionID before it starts sending.
-            FileInviteMessg.SendFileInviteRplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, True, SessionId)
+            FileInviteMessg.SendFileinviteReplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, True, SessionId)
             ' Receiving starts only after the acceptance reply has been sent.
             FileTransfer.FileTransferHandler.FileTransferReceive(FileInfo, Info)
         Else
-            FileInviteMessg.SendFileInviteRplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, False, SessionId)
+            FileInviteMessg.SendFileinviteReplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, False, SessionId)
         End If
     End Sub
     Private Shared Sub FileInviteRplyMessage(ByVal FileInvtRplyMesg As FileInviteRplyMessage)

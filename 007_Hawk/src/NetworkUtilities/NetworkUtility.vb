@@ -12,7 +12,11 @@ Public Class NetworkUtility
     End Function
 
     Public Shared Function GetLocalIPAddresses() As IEnumerable(Of IPAddress)
-        Dim hostEntry As IPHostEntry = Dns.GetHostEntry(Dns.GetHostName())
+        ' Mono answers the machine's own host name, as written, with its network interfaces'
+        ' addresses and passes over the hosts file. Host names ignore case, so asked in capitals
+        ' the name is looked up like any other, and a hosts line can give each copy of the program
+        ' on one machine its own address.
+        Dim hostEntry As IPHostEntry = Dns.GetHostEntry(Dns.GetHostName().ToUpper)
         Dim IPList As New List(Of IPAddress)
         For Each lIP As IPAddress In hostEntry.AddressList
             If lIP.AddressFamily = AddressFamily.InterNetwork Then

@@ -223,7 +223,9 @@ Public Class BuddyListControl
 
         If TypeOf sender Is PictureBox Then
             Dim BuddyCt As PictureBox = sender
-            BuddyCt.BorderStyle = BorderStyle.None
+            ' Mono rebuilds the tile's window when its border changes and reports a leave while
+            ' the pointer is still on it; clearing the border then would loop and swallow clicks.
+            If Not BuddyCt.ClientRectangle.Contains(BuddyCt.PointToClient(MousePosition)) Then BuddyCt.BorderStyle = BorderStyle.None
         End If
 
     End Sub

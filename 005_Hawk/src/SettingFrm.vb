@@ -240,6 +240,8 @@ Public Class SettingFrm
         CloseMe()
     End Sub
     Private Sub CloseMe()
+        ' Close disposes the form and Dispose calls CloseMe again; by then the form is hidden.
+        If Not Visible Then Exit Sub
         'Hide the form with animation
         If SettingsProvider.Current.Settings.GeneralSettings.ShowAnimation Then
             'Set the height and width amount minus the form height until it gets to 0
@@ -273,6 +275,7 @@ Public Class SettingFrm
 
             Next
 
+            Hide()
             Close()
         Else
 

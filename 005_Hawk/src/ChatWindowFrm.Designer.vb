@@ -5,7 +5,8 @@ Partial Class ChatWindowFrm
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        HideMe()
+        'Not from the finalizer, which must not touch the window
+        If disposing Then HideMe()
     End Sub
 
     'Required by the Windows Form Designer

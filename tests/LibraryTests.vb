@@ -6,6 +6,7 @@ Imports Hawk.Serialization.SerializationHelper
 Imports Hawk.Settings
 Imports Xunit
 
+<Collection("Program")>
 Public Class LibraryTests
     <Fact>
     Public Sub ReceivedInfoMessageSignsTheColleagueInOrOut()

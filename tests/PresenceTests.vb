@@ -8,6 +8,7 @@ Imports Hawk.Messages.Transport
 Imports Hawk.Serialization.SerializationHelper
 Imports Xunit
 
+<Collection("Program")>
 Public Class PresenceTests
     <Fact>
     Public Sub ColleagueSignsInChangesStatusAndSignsOut()
@@ -30,6 +31,31 @@ Public Class PresenceTests
         Ben.Status = UserStatus.Offline
         SendAsColleague(New UserUpdateMessage(MyMachine.LocalIPAddress, Ben.IPaddress, Ben), New IPEndPoint(MyMachine.LocalIPAddress, 7779)).Close()
         Assert.True(WaitFor(Function() Tile("presence-ben") Is Nothing))
+    End Sub
+
+    <Fact>
+    Public Sub ChosenStatusGoesToTheColleagues()
+        Start()
+        Dim Dee = Colleague("status-dee", "127.0.0.8")
+        Dim StatusListener As New TcpListener(Dee.IPaddress, 7779)
+        StatusListener.Start()
+        Try
+            SendAsColleague(New UserInfoMessage(MyMachine.LocalIPAddress, Dee.IPaddress, Dee), MyMachine.PresEndpoint).Close()
+            Assert.True(WaitFor(Function() Tile("status-dee") IsNot Nothing))
+            OnUi(Sub()
+                     MainWindow.StatusCmbo.SelectedItem = UserStatus.Busy
+                     GetType(Hawk.Mainfrm).GetMethod("StatusCmbo_SelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow, {MainWindow.StatusCmbo, EventArgs.Empty})
+                 End Sub)
+            Assert.True(WaitFor(Function() StatusListener.Pending))
+            Using Update = StatusListener.AcceptSocket()
+                Dim Msg As UserUpdateMessage = MessageListener.ReadMessage(Update)
+                Assert.Equal(UserStatus.Busy, Msg.Info.Status)
+                Assert.Equal(ClientValues.MySelf.UserName, Msg.Info.UserName)
+            End Using
+        Finally
+            ClientValues.MySelf.Status = UserStatus.Online
+            StatusListener.Stop()
+        End Try
     End Sub
 
     <Fact>

@@ -8,6 +8,23 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
+''' Every test class runs in this collection; when the last has run, the main window closes, as
+''' it does when the user ends the program.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramRun)
+End Class
+
+Public Class ProgramRun
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If MainWindow IsNot Nothing Then OnUi(Sub() MainWindow.Close())
+    End Sub
+End Class
+
+''' <summary>
 ''' Starts the program once, as its start does, on a UI thread of its own, and lets the tests act
 ''' on that thread, talk to it like a colleague and answer its message boxes.
 ''' </summary>

@@ -1,6 +1,7 @@
 Imports Hawk.Client
 Imports Xunit
 
+<Collection("Program")>
 Public Class StartTests
     <Fact>
     Public Sub MainWindowComesUpWithTheOwnNameAndTheStatusChooser()

@@ -15,7 +15,7 @@ Imports Hawk.Settings
 ''' and signs in to the colleagues on the LAN. Closing it signs out and ends the program.
 ''' </summary>
 Public Class Mainfrm
-    Private StatusUpdate As New UpdateStatus
+    Private StatusUpdate As UpdateStatus
 
     Private Sub Mainfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CoreValue.ThreadContext = SynchronizationContext.Current
@@ -26,6 +26,7 @@ Public Class Mainfrm
         ClientValues.MySelf.DisplayName = Saved.PersonalSettings.DisplayName
         ClientValues.MySelf.DisplayImage = Saved.PersonalSettings.DisplayImage
         HawkUserName.Text = ClientValues.MySelf.DisplayName
+        StatusUpdate = New UpdateStatus
         StatusCmbo.DataSource = [Enum].GetValues(GetType(UserStatus))
 
         AddHandler BuddyList.LogIn, AddressOf BuddySignedInOrOut

@@ -89,5 +89,7 @@ Public Class Mainfrm
 
     Private Sub Mainfrm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         StatusUpdate.UpdateMystatus(UserStatus.Offline)
+        ' Mono's NotifyIcon does not join the form's components, so it is not disposed with them.
+        HawkNotifyIcon.Dispose()
     End Sub
 End Class

@@ -114,6 +114,22 @@ Public Module Program
         Return ClientSocket
     End Function
 
+    ''' <summary>
+    ''' The colleague's chat window, once the program has made it.
+    ''' </summary>
+    Public Function ChatWindow(ByVal Info As UserInfo) As Hawk.ChatWindowFrm
+        Dim Window As Hawk.ChatWindowFrm = Nothing
+        WaitFor(Function() Hawk.Core.UI.ContactList.BuddyChatWind.TryGetValue(Info.UserName & "@" & Info.MachineName.ToUpper, Window))
+        Return Window
+    End Function
+
+    ''' <summary>
+    ''' The texts of the messages in a chat window, oldest first.
+    ''' </summary>
+    Public Function ChatLines(ByVal Window As Hawk.ChatWindowFrm) As List(Of String)
+        Return OnUi(Function() Window.ChatTextControl1.ChatTextPanel.Controls.Cast(Of Control).Select(Function(Line) Line.Controls.OfType(Of RichTextBox).First.Text.Replace(vbCr, "")).ToList)
+    End Function
+
     Public Function Tile(ByVal UserName As String) As PictureBox
         Return OnUi(Function() CType(MainWindow.BuddyListControl1.BuddyListPanel.Controls(UserName), PictureBox))
     End Function

@@ -18,6 +18,10 @@ Public Class ChatTextControl
 
         chtbox.Font = New Drawing.Font("Verdena", 8, FontStyle.Regular)
         chtbox.ForeColor = Color.Teal
+        ' Mono drops a RichTextBox's bold and colour when its handle is made, and makes it anew
+        ' when the border changes, so both come before the text.
+        chtbox.BorderStyle = BorderStyle.None
+        chtbox.CreateControl()
         chtbox.AppendText(textname & vbNewLine)
         ' Bolds only the sender prefix, which is the name plus " :".
         chtbox.Select(0, textname.Length)
@@ -42,7 +46,6 @@ Public Class ChatTextControl
         MyPanel.BackColor = Color.LightCyan
 
         chtbox.Dock = DockStyle.Fill
-        chtbox.BorderStyle = BorderStyle.None
         chtbox.BackColor = Color.LightCyan
         chtbox.ScrollBars = RichTextBoxScrollBars.None
         chtbox.ReadOnly = True

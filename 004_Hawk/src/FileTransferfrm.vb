@@ -116,6 +116,9 @@ Public Class FileTransferfrm
   ''' <remarks></remarks>
   Public Sub ReceiveFileThread(ByVal Uinfo As Client.IUserInfo)
     UserInfo = Uinfo
+    ' Listening before this returns, so the acceptance sent next finds the port open.
+    Listener = New TcpListener(MyIP, 7769)
+    Listener.Start()
     Dim t = New Threading.HawkThread(AddressOf ReceiveFile)
     t.Start()
   End Sub
@@ -211,9 +214,6 @@ Public Class FileTransferfrm
     Dim TransferSucces = False
 
     Try
-      Listener = New TcpListener(MyIP, 7769)
-      Listener.Start()
-
       transferClient = Listener.AcceptTcpClient()
 
       netstream = transferClient.GetStream()
@@ -378,7 +378,8 @@ Public Class FileTransferfrm
       End If
 
     Else
-      MyBase.Dispose(disposing)
+      ' Dispose(False) leaves the window on screen; close it on the UI thread, without asking.
+      CoreValues.CoreValue.ThreadContext.Send(Sub(State) MyBase.Dispose(True), Nothing)
       FileTransfer.FileTransferHandler.FileTransferWindow.Remove(FileTransferName)
     End If
 

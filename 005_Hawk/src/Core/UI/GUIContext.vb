@@ -234,9 +234,9 @@ Public Class GUIContext
         If ReplyMessageAction = DialogResult.Yes Then
             ' The invite's SessionID is echoed back, and the sender compares it with its own
             ' CoreValue.SessionID before it starts sending.
-            FileInviteMessg.SendFileinviteReplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, True, SessionId)
-            ' Receiving starts only after the acceptance reply has been sent.
+            ' Receiving starts before the acceptance reply is sent, so the sender finds it listening.
             FileTransfer.FileTransferHandler.FileTransferReceive(FileInfo, Info)
+            FileInviteMessg.SendFileinviteReplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, True, SessionId)
         Else
             FileInviteMessg.SendFileinviteReplyMessage(FileInvtMesg.Sender, FileInvtMesg.Info.ChatEndPoint, FileInfo, False, SessionId)
         End If

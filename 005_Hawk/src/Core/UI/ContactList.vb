@@ -96,7 +96,8 @@ Public Class ContactList
         ' A window is created the first time a colleague is seen. Both branches then push the
         ' latest info to it.
         If Not BuddyChatWind.ContainsKey(BuddyChatInfo) Then
-            BuddyChatWind.Add(BuddyChatInfo, New ChatWindowFrm(User, Machine.ToUpper, BuddyInfo))
+            ' The window is made on the UI thread, which every control must belong to.
+            CoreValue.ThreadContext.Send(Sub(State) BuddyChatWind.Add(BuddyChatInfo, New ChatWindowFrm(User, Machine.ToUpper, BuddyInfo)), Nothing)
             CoreValue.ThreadContext.Send(AddressOf UpdateChatWindowInfo, BuddyInfo)
         Else
             CoreValue.ThreadContext.Send(AddressOf UpdateChatWindowInfo, BuddyInfo)

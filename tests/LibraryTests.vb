@@ -39,27 +39,39 @@ Public Class LibraryTests
         With Provider.Settings
             .GeneralSettings.RunOnStartUp = False
             .GeneralSettings.ShowAnimation = False
+            .GeneralSettings.ShowPopups = False
+            .GeneralSettings.AudioAlerts = False
+            .GeneralSettings.EnableStatusLogging = False
             .GeneralSettings.DownloadsFolder = "/tmp/hawk-test-downloads"
             .PersonalSettings.DisplayName = "Tester"
             .PersonalSettings.DisplayImage = New Bitmap(96, 96)
             .ChatSettings.EnableLogging = False
+            .ChatSettings.ShowPopups = False
+            .ChatSettings.AudioAlerts = False
             .ConnectionSettings.PresencePort = 7788
             .ConnectionSettings.ChatPort = 7798
+            .ConnectionSettings.BindToIP = "127.0.0.99"
         End With
         Provider.Save()
         Assert.True(Updated)
 
         Dim Reloaded As HawkSettings = New SettingsProvider().Settings
-        Assert.False(Reloaded.GeneralSettings.RunOnStartUp)
-        Assert.False(Reloaded.GeneralSettings.ShowAnimation)
-        Assert.True(Reloaded.GeneralSettings.ShowPopups)
-        Assert.Equal("/tmp/hawk-test-downloads", Reloaded.GeneralSettings.DownloadsFolder)
-        Assert.Equal("Tester", Reloaded.PersonalSettings.DisplayName)
-        Assert.Equal(96, Reloaded.PersonalSettings.DisplayImage.Width)
-        Assert.False(Reloaded.ChatSettings.EnableLogging)
-        Assert.Equal(7788, Reloaded.ConnectionSettings.PresencePort)
-        Assert.Equal(7798, Reloaded.ConnectionSettings.ChatPort)
-        Assert.Equal(MyMachine.LocalIPAddress.ToString, Reloaded.ConnectionSettings.BindToIP)
         IO.File.Delete(HawkSettings.SettingsFile)
+        With Reloaded
+            Assert.False(.GeneralSettings.RunOnStartUp Or .GeneralSettings.ShowAnimation Or .GeneralSettings.ShowPopups Or .GeneralSettings.AudioAlerts Or .GeneralSettings.EnableStatusLogging)
+            Assert.Equal("/tmp/hawk-test-downloads", .GeneralSettings.DownloadsFolder)
+            Assert.Equal("Tester", .PersonalSettings.DisplayName)
+            Assert.Equal(96, .PersonalSettings.DisplayImage.Width)
+            Assert.False(.ChatSettings.EnableLogging Or .ChatSettings.ShowPopups Or .ChatSettings.AudioAlerts)
+            Assert.Equal(7788, .ConnectionSettings.PresencePort)
+            Assert.Equal(7798, .ConnectionSettings.ChatPort)
+            Assert.Equal("127.0.0.99", .ConnectionSettings.BindToIP)
+        End With
+        ' With no file, the defaults.
+        With New SettingsProvider().Settings
+            Assert.True(.GeneralSettings.ShowPopups)
+            Assert.Equal(MyMachine.PresPort, .ConnectionSettings.PresencePort)
+            Assert.Equal(MyMachine.DisplayName, .PersonalSettings.DisplayName)
+        End With
     End Sub
 End Class

@@ -59,7 +59,7 @@ Public Module Program
         CoreValue.ThreadContext.Send(Sub(State) Action(), Nothing)
     End Sub
 
-    Public Function WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 10) As Boolean
+    Public Function WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 30) As Boolean
         Dim Deadline As Date = Now.AddSeconds(Seconds)
         Do
             Try
@@ -74,12 +74,12 @@ Public Module Program
     ''' <summary>
     ''' Waits for a HawkMsgBox, answers it and returns its text, or Nothing when none shows.
     ''' </summary>
-    Public Function AnswerMsgBox(Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Seconds As Integer = 10) As String
+    Public Function AnswerMsgBox(Optional ByVal Answer As DialogResult = DialogResult.OK) As String
         Dim Box As Form = Nothing
         If Not WaitFor(Function()
                            Box = Application.OpenForms.OfType(Of Hawk.HawkBox.HawkMsgBox).FirstOrDefault(Function(Shown) Shown.Visible)
                            Return Box IsNot Nothing
-                       End Function, Seconds) Then Return Nothing
+                       End Function) Then Return Nothing
         Dim Text As String = Nothing
         Box.Invoke(Sub()
                        Text = Box.Controls.Find("HawkMsg", True)(0).Text

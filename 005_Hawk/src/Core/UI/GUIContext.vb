@@ -66,6 +66,11 @@ Public Class GUIContext
         UserName = BuddyInfo.DisplayName
         Host = BuddyInfo.MachineName
 
+        If Settings.SettingsProvider.Current.Settings.GeneralSettings.EnableStatusLogging = True Then
+            Dim DtRepo As New History.DataRepository
+            DtRepo.LogStatus(UserName, Host, BuddyInfo.Status.ToString, DateTime.Now)
+        End If
+
         ' Only Online and Offline raise a balloon. Every other status shows nothing.
         If BuddyInfo.Status = UserStatus.Online Then
             If Settings.SettingsProvider.Current.Settings.GeneralSettings.ShowPopups = True Then

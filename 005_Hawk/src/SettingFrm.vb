@@ -340,7 +340,9 @@ Public Class SettingFrm
     ''' <remarks></remarks>
     Private Sub SaveImage(ByVal finalimg As Bitmap)
         'Get the application filepath than add profile folder
-        Dim profilefolder As String = System.Environment.CurrentDirectory() & "\Profile"
+        ' Built with Path.Combine: Image.Save hands the path to libgdiplus, which MONO_IOMAP does
+        ' not reach, so a backslash there names a file instead of a folder.
+        Dim profilefolder As String = System.IO.Path.Combine(System.Environment.CurrentDirectory(), "Profile")
         'Check if the profile folder doesnt exists
         If Not System.IO.Directory.Exists(profilefolder) Then
             'Create the profile folder
@@ -348,7 +350,7 @@ Public Class SettingFrm
         End If
 
         'Save the image
-        finalimg.Save(profilefolder & "\" & Hawk.Client.ClientValues.MySelf.UserName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        finalimg.Save(System.IO.Path.Combine(profilefolder, Hawk.Client.ClientValues.MySelf.UserName & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
     End Sub
 
     Private Sub SetPathBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPathBtn.Click

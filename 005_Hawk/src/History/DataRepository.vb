@@ -8,7 +8,7 @@ Namespace History
 Public Class DataRepository
     Private Shared ReadOnly HistoryLock As New Object
 
-    Public Shared ReadOnly Property HistoryFile As String
+    Private Shared ReadOnly Property HistoryFile As String
         Get
             Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Hawk", "History.xml")
         End Get

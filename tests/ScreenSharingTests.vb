@@ -12,11 +12,8 @@ Public Class ScreenSharingTests
         AddHandler Share.StopShreService, Sub() Stopped = True
         Share.StartScreenPresenceService(MyMachine.LocalIPAddress)
 
-        Dim Viewer As ScreenViewer = Nothing
-        Assert.True(WaitFor(Function()
-                                Viewer = OnUi(Function() Application.OpenForms.OfType(Of ScreenViewer).FirstOrDefault)
-                                Return Viewer IsNot Nothing AndAlso OnUi(Function() Viewer.Controls.OfType(Of PictureBox).First.Image IsNot Nothing)
-                            End Function))
+        Dim Viewer = SharedViewer()
+        Assert.True(WaitFor(Function() OnUi(Function() Viewer.Controls.OfType(Of PictureBox).First.Image IsNot Nothing)))
         Assert.Equal(Screen.PrimaryScreen.Bounds.Size, OnUi(Function() Viewer.Controls.OfType(Of PictureBox).First.Image.Size))
 
         Share.StopScreenPresenceService()
@@ -31,12 +28,20 @@ Public Class ScreenSharingTests
         Dim Share As New ScreenPresenceService
         AddHandler Share.StopShreService, Sub() Stopped = True
         Share.StartScreenPresenceService(MyMachine.LocalIPAddress)
+        Dim Viewer = SharedViewer()
+        OnUi(Sub() Viewer.Close())
+        Assert.True(WaitFor(Function() Stopped))
+    End Sub
+
+    ''' <summary>
+    ''' The window the program's screen listener opened for the share.
+    ''' </summary>
+    Private Function SharedViewer() As ScreenViewer
         Dim Viewer As ScreenViewer = Nothing
         Assert.True(WaitFor(Function()
                                 Viewer = OnUi(Function() Application.OpenForms.OfType(Of ScreenViewer).FirstOrDefault)
                                 Return Viewer IsNot Nothing
                             End Function))
-        OnUi(Sub() Viewer.Close())
-        Assert.True(WaitFor(Function() Stopped))
-    End Sub
+        Return Viewer
+    End Function
 End Class

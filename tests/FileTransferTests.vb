@@ -25,6 +25,7 @@ Public Class FileTransferTests
             Dim Finfo As New Hawk.Client.FileTransfer.FileInfo(Source, "transfer-test.bin", FileSizeMethod.GetFileSize(Bytes.Length), Bytes.Length, 5)
 
             SendAsColleague(New FileInviteMessage(MyMachine.LocalIPAddress, Ivy.IPaddress, Ivy, Finfo), MyMachine.ChatEndpoint).Close()
+            Assert.True(WaitFor(Function() OnUi(Function() Application.OpenForms.OfType(Of Hawk.HawkBox.HawkMsgBox).Any(Function(Box) Box.Visible AndAlso Not Box.InvokeRequired))))
             Assert.Contains("file-ivy Display Sending.... transfer-test.bin", AnswerMsgBox(DialogResult.Yes))
             Assert.True(WaitFor(Function() IvyChat.Pending))
             Using Reply = IvyChat.AcceptSocket()

@@ -82,9 +82,11 @@ Public Class MsgBox
     ''' </summary>
     ''' <param name="msg">text to display</param>
     Public Shared Function HawkMsgBox(ByVal msg As String)
-        Dim _HawkMsgBox As HawkMsgBox
-        _HawkMsgBox = New HawkMsgBox(msg)
-        _HawkMsgBox.ShowDialog()
+        Dim _HawkMsgBox As HawkMsgBox = Nothing
+        OnUiThread(Sub()
+                       _HawkMsgBox = New HawkMsgBox(msg)
+                       _HawkMsgBox.ShowDialog()
+                   End Sub)
         Return _HawkMsgBox.DialogResult
     End Function
     ''' <summary>
@@ -93,10 +95,23 @@ Public Class MsgBox
     ''' <param name="msg">Text to show</param>
     ''' <param name="msgtype">HawkMsgType</param>
     Public Shared Function HawkMsgBox(ByVal msg As String, ByVal msgtype As HawkMsgType)
-        Dim _HawkMsgBox As HawkMsgBox
-        _HawkMsgBox = New HawkMsgBox(msg, msgtype)
-        _HawkMsgBox.ShowDialog()
+        Dim _HawkMsgBox As HawkMsgBox = Nothing
+        OnUiThread(Sub()
+                       _HawkMsgBox = New HawkMsgBox(msg, msgtype)
+                       _HawkMsgBox.ShowDialog()
+                   End Sub)
         Return _HawkMsgBox.DialogResult
     End Function
+    ''' <summary>
+    ''' Runs Show on the UI thread once the start has set ThreadContext, and waits for it: Mono's
+    ''' windows share one X connection, which a box made on another thread can break.
+    ''' </summary>
+    Private Shared Sub OnUiThread(ByVal Show As Action)
+        If CoreValues.CoreValue.ThreadContext Is Nothing Then
+            Show()
+        Else
+            CoreValues.CoreValue.ThreadContext.Send(Sub(State) Show(), Nothing)
+        End If
+    End Sub
 End Class
 End Namespace

@@ -46,6 +46,7 @@ Public Class FileInfo
     ''' </summary>
     Public Sub New(Finfo As IFileInfo)
         FileName = Finfo.FileName
+        FileNamePath = Finfo.FileNamePath
         FileSize = Finfo.FileSize
         FileSizeBytes = Finfo.FileSizeBytes
         NoOfPackets = Finfo.NoOfPackets

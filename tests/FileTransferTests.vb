@@ -22,6 +22,10 @@ Public Class FileTransferTests
             Dim Bytes(5000) As Byte
             Call New Random(7).NextBytes(Bytes)
             File.WriteAllBytes(Source, Bytes)
+            ' A longer file of the same name from before is replaced, not overwritten in part.
+            Dim Received = Path.Combine(SettingsProvider.Current.Settings.GeneralSettings.DownloadsFolder, "transfer-test.bin")
+            Directory.CreateDirectory(Path.GetDirectoryName(Received))
+            File.WriteAllBytes(Received, New Byte(9999) {})
             Dim Finfo As New Hawk.Client.FileTransfer.FileInfo(Source, "transfer-test.bin", FileSizeMethod.GetFileSize(Bytes.Length), Bytes.Length, 5)
 
             SendAsColleague(New FileInviteMessage(MyMachine.LocalIPAddress, Ivy.IPaddress, Ivy, Finfo), MyMachine.ChatEndpoint).Close()
@@ -44,7 +48,6 @@ Public Class FileTransferTests
             Dim Boxes = {AnswerMsgBox(), AnswerMsgBox()}
             Assert.Contains("File Successfully Sent...", Boxes)
             Assert.Contains("File  Succesfully Received...", Boxes)
-            Dim Received = Path.Combine(SettingsProvider.Current.Settings.GeneralSettings.DownloadsFolder, "transfer-test.bin")
             Assert.Equal(Bytes, File.ReadAllBytes(Received))
             Assert.True(WaitFor(Function() Not FileTransferHandler.FileTransferWindow.ContainsKey("transfer-test.bin")))
         Finally

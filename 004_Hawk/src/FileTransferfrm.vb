@@ -65,7 +65,7 @@ Public Class FileTransferfrm
   Dim FileName As String
   Dim NoOfPackets As Integer
   Dim FileSizeBytes As Long
-  Dim totalreadbytes As Integer = 0
+  Dim totalreadbytes As Long = 0
   Dim ReadBytes As Integer
   Dim CurrentPacketLength As Integer
 
@@ -73,7 +73,7 @@ Public Class FileTransferfrm
   Dim MyIP As System.Net.IPAddress = Client.ClientValues.MySelf.IPaddress
   Dim RecData(0 To BufferSize - 1) As Byte
   Dim RecBytes As Integer
-  Dim totalrecbytes As Integer = 0
+  Dim totalrecbytes As Long = 0
   Dim UserInfo As Client.IUserInfo
   Dim CancelPending = False
 
@@ -136,6 +136,7 @@ Public Class FileTransferfrm
     ' Set the name for the thread
     System.Threading.Thread.CurrentThread.Name = FileName + " Sending Thread"
     Dim TransferSucces = False
+    Dim sb As FileStream = Nothing
 
     Try
       transferClient = New TcpClient()
@@ -152,8 +153,8 @@ Public Class FileTransferfrm
 
       ''Send File Thread
 
-      Dim sb = New FileStream(FileNamePath, FileMode.Open, FileAccess.Read)
-      Dim filesize As Integer = CType(sb.Length, Integer)
+      sb = New FileStream(FileNamePath, FileMode.Open, FileAccess.Read)
+      Dim filesize As Long = sb.Length
       Dim loopcount As Double = 0.0
 
       ''*************************** Sending File**********************************
@@ -190,6 +191,8 @@ Public Class FileTransferfrm
       netstream.Close()
       transferClient.Close()
     Catch ex As Exception
+      If sb IsNot Nothing Then sb.Close()
+      If transferClient IsNot Nothing Then transferClient.Close()
       HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Critical)
     End Try
 
@@ -212,6 +215,7 @@ Public Class FileTransferfrm
     ' Set the name for the thread
     System.Threading.Thread.CurrentThread.Name = FileName + " Receiving Thread"
     Dim TransferSucces = False
+    Dim file As FileStream = Nothing
 
     Try
       transferClient = Listener.AcceptTcpClient()
@@ -229,7 +233,7 @@ Public Class FileTransferfrm
       End If
 
       Dim fileSavePath = CObj(SaveFilePath())
-      Dim file = New FileStream(fileSavePath, FileMode.OpenOrCreate, FileAccess.Write)
+      file = New FileStream(fileSavePath, FileMode.Create, FileAccess.Write)
 
       System.Threading.Thread.Sleep(50)
 
@@ -289,6 +293,8 @@ Public Class FileTransferfrm
       transferClient.Close()
 
     Catch ex As Exception
+      If file IsNot Nothing Then file.Close()
+      If transferClient IsNot Nothing Then transferClient.Close()
       HawkBox.MsgBox.HawkMsgBox("File Transfer Canceled or Error Occured Check Network Connection", HawkBox.HawkMsgType.Critical)
     End Try
 

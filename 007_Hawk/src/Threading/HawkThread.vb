@@ -18,7 +18,7 @@ Public Class HawkThread
     End Sub
     Private Sub ThreadFunction()
         'Thread Function to Begin Invoke Method
-        HawkThreadFunction.BeginInvoke(Nothing, Nothing)
+        HawkThreadFunction.BeginInvoke(AddressOf HawkThreadFunction.EndInvoke, Nothing)
         Return
     End Sub
 End Class

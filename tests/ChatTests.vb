@@ -16,6 +16,15 @@ Public Class ChatTests
         WaitFor(Function() ChatLines(Window).Count > 0)
         Assert.Equal({"chat-eve Display :" & vbLf & "hello there"}, ChatLines(Window))
         Assert.True(OnUi(Function() Window.Visible))
+
+        ' A message wider than the window wraps, and its panel grows to show the last line too.
+        Dim LongText As String = String.Join(" ", Enumerable.Repeat("many words", 40))
+        SendAsColleague(New ChatMessage(MyMachine.LocalIPAddress, LongText, Eve.IPaddress, Eve), MyMachine.ChatEndpoint).Close()
+        Assert.True(WaitFor(Function() ChatLines(Window).Count = 2))
+        Assert.True(OnUi(Function()
+                             Dim Line = Window.ChatTextControl1.ChatTextPanel.Controls(1).Controls.OfType(Of RichTextBox).First
+                             Return Line.GetPositionFromCharIndex(Line.TextLength - 1).Y + Line.Font.Height <= Line.ClientSize.Height
+                         End Function))
     End Sub
 
     <Fact>

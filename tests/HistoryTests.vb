@@ -35,6 +35,18 @@ Public Class HistoryTests
         Assert.Contains(OnUi(Function() Cells(History.DataGridView2)), Function(Row) Row.EndsWith("|hist-kim Display|" & ClientValues.MySelf.DisplayName & "|logged line"))
         OnUi(Sub() ClickTab(History, "StatusTab_Click"))
         Assert.Contains("hist-kim Display|hist-kim-pc|Online", OnUi(Function() Cells(History.DataGridView1)))
+
+        ' Pressing the title, or the form, and moving without the pointer moving leaves the window
+        ' where it is.
+        Dim Before As Point = OnUi(Function() History.Location)
+        For Each Part As Control In {History.HawkTitle, History}
+            OnUi(Sub()
+                     For Each Handler In {"OnMouseDown", "OnMouseMove"}
+                         GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Part, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                     Next
+                 End Sub)
+            Assert.Equal(Before, OnUi(Function() History.Location))
+        Next
         OnUi(Sub() History.Hide())
     End Sub
 

@@ -7,6 +7,7 @@ Imports Hawk.Core.UI
 Public Class BuddyListControl
 
     Private BuddyInfoToolTip As System.Windows.Forms.ToolTip
+    Private BuddyToolTips As New Dictionary(Of String, System.Windows.Forms.ToolTip)
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -43,9 +44,9 @@ Public Class BuddyListControl
             ' the bitmap's size.
             SetupAnchors()
 
-            ' Each AddBuddy replaces this field. UpdateStatus writes to the tooltip created by the
-            ' most recent AddBuddy.
+            ' Each tile has its own tooltip, which UpdateStatus takes up again.
             BuddyInfoToolTip = New System.Windows.Forms.ToolTip
+            BuddyToolTips(HawkUser.UserName) = BuddyInfoToolTip
             ToolTipInfo(HawkUser, BuddyCt)
             'Draw Graphic
             DrawGrpx(HawkUser, BuddyCt)
@@ -59,6 +60,7 @@ Public Class BuddyListControl
         If BuddyListPanel.Controls.ContainsKey(BuddyInfo.UserName) Then
             Dim BuddyCt As Control = BuddyListPanel.Controls(BuddyInfo.UserName)
             BuddyListPanel.Controls.Remove(BuddyCt)
+            BuddyToolTips(BuddyInfo.UserName).Dispose()
             If SettingsProvider.Current.Settings.GeneralSettings.AudioAlerts Then
                 My.Computer.Audio.Play(My.Resources.logout, AudioPlayMode.Background)
             End If
@@ -78,6 +80,7 @@ Public Class BuddyListControl
                 .Name = HawkUser.UserName
                 .Tag = HawkUser
             End With
+            BuddyInfoToolTip = BuddyToolTips(HawkUser.UserName)
             ToolTipInfo(HawkUser, BuddyCt)
             'Draw Grapix
             DrawGrpx(HawkUser, BuddyCt)
@@ -116,15 +119,15 @@ Public Class BuddyListControl
         ' A status not listed here draws no icon.
         Select Case CType(HawkUser.Status, Hawk.Client.UserStatus)
             Case UserStatus.Online
-                GrpxWrk.DrawImage(My.Resources.online, 265, 10, 18, 18)
+                GrpxWrk.DrawImage(My.Resources.online, HawkBuddy.Width - 21, 10, 18, 18)
             Case UserStatus.Busy
-                GrpxWrk.DrawImage(My.Resources.busy, 265, 10, 18, 18)
+                GrpxWrk.DrawImage(My.Resources.busy, HawkBuddy.Width - 21, 10, 18, 18)
             Case UserStatus.BeRightBack
-                GrpxWrk.DrawImage(My.Resources.rightback, 265, 10, 18, 18)
+                GrpxWrk.DrawImage(My.Resources.rightback, HawkBuddy.Width - 21, 10, 18, 18)
             Case UserStatus.Away
-                GrpxWrk.DrawImage(My.Resources.away, 265, 10, 18, 18)
+                GrpxWrk.DrawImage(My.Resources.away, HawkBuddy.Width - 21, 10, 18, 18)
             Case UserStatus.Offline
-                GrpxWrk.DrawImage(My.Resources.offline, 265, 10, 18, 18)
+                GrpxWrk.DrawImage(My.Resources.offline, HawkBuddy.Width - 21, 10, 18, 18)
         End Select
 
         Dim uwName As SizeF = GrpxWrk.MeasureString(DisplayName, FontBuddy)
@@ -132,6 +135,8 @@ Public Class BuddyListControl
         ' 2 = 5.5.
         GrpxWrk.DrawString(DisplayName, FontBuddy, FontBrush, 40, (HawkBuddy.Height - uwName.Height) / 2)
         GrpxWrk.Dispose()
+        FontBuddy.Dispose()
+        If HawkBuddy.Image IsNot Nothing Then HawkBuddy.Image.Dispose()
         HawkBuddy.Image = GrPxBmp
         HawkBuddy.Refresh()
 

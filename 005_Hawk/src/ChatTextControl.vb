@@ -14,9 +14,9 @@ Public Class ChatTextControl
         Dim textname As String = SenderName + " :"
         chtbox = New RichTextBox
 
-        myFont = New Drawing.Font("Verdena", 8, FontStyle.Bold)
+        myFont = New Drawing.Font("Verdana", 8, FontStyle.Bold)
 
-        chtbox.Font = New Drawing.Font("Verdena", 8, FontStyle.Regular)
+        chtbox.Font = New Drawing.Font("Verdana", 8, FontStyle.Regular)
         chtbox.ForeColor = Color.Teal
         ' Mono drops a RichTextBox's bold and colour when its handle is made, and makes it anew
         ' when the border changes, so both come before the text.
@@ -52,7 +52,7 @@ Public Class ChatTextControl
         lines = chtbox.Lines.Length
         gfx = chtbox.CreateGraphics
 
-        s = gfx.MeasureString(chtbox.Text, chtbox.Font)
+        s = gfx.MeasureString(chtbox.Text, chtbox.Font, chtbox.Width)
 
         gfx.Dispose()
 

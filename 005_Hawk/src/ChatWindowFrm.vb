@@ -53,7 +53,7 @@ Public Class ChatWindowFrm
 
     Private Sub ChatWindowFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, HawkUserTitle.MouseDown
         If e.Button = MouseButtons.Left Then
-            mouseOffset = New Point(-e.X, -e.Y)
+            mouseOffset = New Point(Left - MousePosition.X, Top - MousePosition.Y)
         End If
     End Sub
 

@@ -24,6 +24,7 @@ Public Class Historyfrm
         GP.AddPolygon(Newpoints)
 
         Me.Region = New Region(GP)
+        GP.Dispose()
     End Sub
 
 
@@ -43,11 +44,11 @@ Public Class Historyfrm
         End If
     End Sub
 
-    Private Sub HawkHistory_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles HawkTitle.MouseDown
+    Private Sub HawkHistory_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseDown, HawkTitle.MouseDown
         If e.Button = MouseButtons.Left Then
-            ' The offset is stored negated, so MouseMove can add it to the cursor position. This
-            ' keeps the grabbed point of the title under the cursor.
-            mouseOffset = New Point(-e.X, -e.Y)
+            ' The offset is from the cursor to the form's corner, so MouseMove can add it to the
+            ' cursor position. This keeps the grabbed point under the cursor.
+            mouseOffset = New Point(Left - MousePosition.X, Top - MousePosition.Y)
         End If
     End Sub
 #End Region

@@ -38,7 +38,7 @@ Public Class SettingFrm
     End Sub
     'Overriding OnPaint event to paint the form outline
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-
+        MyBase.OnPaint(e)
         'Draw the round border
         Dim polygongeo As New System.Drawing.Drawing2D.GraphicsPath()
         ' Octagon with 12-pixel corners cut off. It is rebuilt on every paint from the current
@@ -55,10 +55,11 @@ Public Class SettingFrm
         p(7) = New Point(0, Me.Height - 12)
         polygongeo.AddPolygon(p)
         Me.Region = New System.Drawing.Region(polygongeo)
+        polygongeo.Dispose()
     End Sub
     'Remember where the form was grabbed
     Private Sub SettingFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        mouseOffset = New Point(-e.X, -e.Y)
+        mouseOffset = New Point(Left - MousePosition.X, Top - MousePosition.Y)
     End Sub
     'Make it possible to move the form
     Private Sub SettingFrm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove, HawkSettingsTitle.MouseMove
@@ -329,6 +330,7 @@ Public Class SettingFrm
         g.DrawImage(UserImg, 0, 0, 96, 96)
 
         g.Dispose()
+        UserImg.Dispose()
 
         DisplayPictBox.Image = finalimg
         DisplayPictBox.Refresh()

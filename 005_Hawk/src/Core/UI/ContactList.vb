@@ -51,7 +51,7 @@ Public Class ContactList
 
         If ClientValues.Buddylist.ContainsKey(FullName) Then
             ClientValues.Buddylist.Remove(FullName)
-            CoreValue.ConnectedPeers.Remove(FullName)
+            CoreValue.ConnectedPeers.Remove(BuddyInfo.MachineName.ToUpper)
             CoreValue.ThreadContext.Send(AddressOf UpdateChatWindowInfo, BuddyInfo)
 
             ' The status is set to Offline before the window and tile are refreshed, so both show

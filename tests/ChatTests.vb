@@ -65,6 +65,7 @@ Public Class ChatTests
                 Dim Msg As ChatMessage = MessageListener.ReadMessage(Received)
                 Assert.Equal("hi gus", Msg.Message)
                 Assert.Equal(ClientValues.MySelf.UserName, Msg.Info.UserName)
+                Assert.True(ClosedBySender(Received))
             End Using
             Assert.Contains("ME :" & vbLf & "hi gus", ChatLines(Window))
             Assert.Equal("", OnUi(Function() Window.ChatText.Text))

@@ -36,6 +36,7 @@ Public Class FileTransferTests
                 Dim Msg As FileInviteRplyMessage = MessageListener.ReadMessage(Reply)
                 Assert.True(Msg.FAction)
                 Assert.Equal(CoreValue.SessionID, Msg.SessionID)
+                Assert.True(ClosedBySender(Reply))
             End Using
 
             ' The colleague's side: the program's own sending window, aimed at this machine.
@@ -72,6 +73,7 @@ Public Class FileTransferTests
             Dim Invite As FileInviteMessage
             Using Received = JayChat.AcceptSocket()
                 Invite = MessageListener.ReadMessage(Received)
+                Assert.True(ClosedBySender(Received))
             End Using
             ' 1025 bytes go in two packets of up to 1024.
             Assert.Equal(1025, Invite.FileInfo.FileSizeBytes)

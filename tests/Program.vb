@@ -105,13 +105,21 @@ Public Module Program
     End Function
 
     ''' <summary>
-    ''' Sends a message the way the program's senders do: serialized, on a socket left open.
+    ''' Sends a message the way the program's senders do, serialized, and returns the open socket.
     ''' </summary>
     Public Function SendAsColleague(ByVal Message As Object, ByVal EndPoint As IPEndPoint) As Socket
         Dim ClientSocket As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
         ClientSocket.Connect(EndPoint)
         ClientSocket.Send(Serialize(Message))
         Return ClientSocket
+    End Function
+
+    ''' <summary>
+    ''' Whether the sender closes the socket within five seconds, with nothing more sent.
+    ''' </summary>
+    Public Function ClosedBySender(ByVal Received As Socket) As Boolean
+        Received.ReceiveTimeout = 5000
+        Return Received.Receive(New Byte(0) {}) = 0
     End Function
 
     ''' <summary>

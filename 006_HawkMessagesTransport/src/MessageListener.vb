@@ -42,8 +42,8 @@ Public Class MessageListener
     End Sub
 
     ''' <summary>
-    ''' Reads until the bytes received so far make one whole message. The senders never close
-    ''' their sockets, so the end of the stream is not awaited.
+    ''' Reads until the bytes received so far make one whole message. A sender that waits for an
+    ''' answer keeps its socket open, so the end of the stream is not awaited.
     ''' </summary>
     Public Shared Function ReadMessage(ByVal ClientSocket As Socket) As Object
         Dim Received As New IO.MemoryStream

@@ -39,6 +39,8 @@ Public Class SendBuzzMessage
 
             MsgBox.HawkMsgBox("Network Error Message could not delivered to target try again", HawkMsgType.Critical)
 
+        Finally
+            If ChatSocket IsNot Nothing Then ChatSocket.Close()
         End Try
 
         Return MsgResponse

@@ -37,6 +37,8 @@ Public Class SendChatMessage
 
             MsgBox.HawkMsgBox("Network Error try again", HawkMsgType.Critical)
 
+        Finally
+            If ChatSocket IsNot Nothing Then ChatSocket.Close()
         End Try
 
         Return MsgResponse

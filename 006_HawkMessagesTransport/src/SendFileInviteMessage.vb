@@ -44,6 +44,8 @@ Public Class SendFileInviteMessage
 
             MsgBox.HawkMsgBox("Network Error File Transfer Task could not Initiated try again", HawkMsgType.Critical)
 
+        Finally
+            If ChatSocket IsNot Nothing Then ChatSocket.Close()
         End Try
 
         Return MsgResponse

@@ -47,6 +47,8 @@ Public Class SendFileInviteRplyMessage
             End If
 
 
+        Finally
+            If ChatSocket IsNot Nothing Then ChatSocket.Close()
         End Try
 
         Return MsgResponse

@@ -39,6 +39,8 @@ Public Class SendFileTransferCancelMessage
 
         Catch ex As Exception
 
+        Finally
+            If ChatSocket IsNot Nothing Then ChatSocket.Close()
         End Try
 
         Return MsgResponse

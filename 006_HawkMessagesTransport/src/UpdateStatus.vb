@@ -16,6 +16,7 @@ Public Class UpdateStatus
                     Dim ClientSocket As New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
                     Dim RemoteEP As New IPEndPoint(kvp, 7779)
                     GiveUpdateMessage.Giveupdate(ClientSocket, kvp, RemoteEP)
+                    ClientSocket.Close()
                 Catch ex As Exception
                 End Try
             Next

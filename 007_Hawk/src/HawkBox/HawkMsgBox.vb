@@ -67,7 +67,7 @@ Public Class HawkMsgBox
     End Sub
 
     Private Sub SettingFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, HawkMsgBoxTitle.MouseDown
-        mouseOffset = New Point(-e.X, -e.Y)
+        mouseOffset = New Point(Left - MousePosition.X, Top - MousePosition.Y)
     End Sub
     Private Sub OKbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKbtn.Click
         Me.Close()
@@ -86,6 +86,7 @@ Public Class MsgBox
         OnUiThread(Sub()
                        _HawkMsgBox = New HawkMsgBox(msg)
                        _HawkMsgBox.ShowDialog()
+                       _HawkMsgBox.Dispose()
                    End Sub)
         Return _HawkMsgBox.DialogResult
     End Function
@@ -99,6 +100,7 @@ Public Class MsgBox
         OnUiThread(Sub()
                        _HawkMsgBox = New HawkMsgBox(msg, msgtype)
                        _HawkMsgBox.ShowDialog()
+                       _HawkMsgBox.Dispose()
                    End Sub)
         Return _HawkMsgBox.DialogResult
     End Function

@@ -2,7 +2,6 @@ Imports System.Net.Sockets
 Imports System.Threading
 Imports System.IO
 Imports System.Net
-Imports Hawk.Client.TypeExtensions
 
 Public Class FileTransferfrm
 

@@ -1,7 +1,6 @@
 Imports Hawk.Client
 Imports Hawk.Settings
 Imports Hawk.CoreValues
-Imports Hawk.Utilities
 Imports Hawk.Core.UI
 
 Public Class BuddyListControl

@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.Windows.Forms
-Imports Hawk.Utilities.EncryptionEngine
 Imports Hawk.Client.ClientValues
 Imports Hawk.HawkBox
 Public Class Buzz

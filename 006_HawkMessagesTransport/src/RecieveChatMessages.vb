@@ -1,4 +1,4 @@
-Imports Hawk.ClientValues
+Imports Hawk.Client.ClientValues
 Imports Hawk.CoreValues
 Imports System.Net.Sockets
 Imports Hawk.Core.BuddyList

@@ -5,7 +5,6 @@ Imports Hawk.Client.ClientValues
 Imports Hawk.CoreValues
 Imports Hawk.Serialization.SerializationHelper
 Imports Hawk.Messages
-Imports Hawk.Utilities.EncryptionEngine
 Imports Hawk.HawkBox
 Imports Hawk.HawkBox.MsgBox
 

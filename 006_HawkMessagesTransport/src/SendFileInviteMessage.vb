@@ -6,7 +6,6 @@ Imports Hawk.CoreValues
 Imports Hawk.Client.FileTransfer
 Imports Hawk.Serialization.SerializationHelper
 Imports Hawk.Messages
-Imports Hawk.Utilities.EncryptionEngine
 Imports Hawk.HawkBox
 Imports Hawk.HawkBox.MsgBox
 

@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports Hawk.CoreValues
-Imports Hawk.ClientValues
+Imports Hawk.Client.ClientValues
 Imports Hawk.Client
 
 Public Class UpdateStatus

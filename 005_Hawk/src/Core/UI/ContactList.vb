@@ -1,6 +1,5 @@
 Imports Hawk.Client
 Imports Hawk.CoreValues
-Imports Hawk.Utilities
 
 Namespace Core.UI
 Public Class ContactList

@@ -6,11 +6,11 @@ Imports System.Net
 Public Class FileTransferfrm
 
   Dim mouseOffset As Point
-  Private Sub SettingFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+  Private Sub FileTransferfrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
     ' Get mouse position relative to this window
     mouseOffset = New Point(-e.X, -e.Y)
   End Sub
-  Private Sub SettingFrm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+  Private Sub FileTransferfrm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
     ' Move window
     If e.Button = Windows.Forms.MouseButtons.Left Then
       Dim mousePos As Point = Control.MousePosition

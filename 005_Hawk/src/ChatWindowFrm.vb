@@ -94,23 +94,23 @@ Public Class ChatWindowFrm
 
             If SettingsProvider.Current.Settings.GeneralSettings.ShowAnimation Then
                 Dim Fsize As Size = Me.Size
-                Dim t As Integer = CInt(Me.Height / 25)
-                Dim t1 As Integer = CInt(Me.Width / 25)
-                Dim x As Integer = Me.Controls.Count - 1
+                Dim StepHeight As Integer = CInt(Me.Height / 25)
+                Dim StepWidth As Integer = CInt(Me.Width / 25)
+                Dim LastControl As Integer = Me.Controls.Count - 1
 
                 Me.Height = 0
                 Me.Width = 0
                 Me.Show()
-                For y As Integer = 0 To x
+                For y As Integer = 0 To LastControl
                     Me.Controls(y).Hide()
                 Next
                 For c As Integer = 1 To 25
-                    Me.Height = Me.Height + t
-                    Me.Width = Me.Width + t1
+                    Me.Height = Me.Height + StepHeight
+                    Me.Width = Me.Width + StepWidth
                     Me.Refresh()
                 Next
-                For xy As Integer = 0 To x
-                    Me.Controls(xy).Show()
+                For y As Integer = 0 To LastControl
+                    Me.Controls(y).Show()
                 Next
                 Me.Size = Fsize
             Else
@@ -122,20 +122,20 @@ Public Class ChatWindowFrm
     Public Sub HideMe()
         If SettingsProvider.Current.Settings.GeneralSettings.ShowAnimation Then
             Dim Fsize As Size = Me.Size
-            Dim t As Integer = CInt(Me.Height / 25)
-            Dim t1 As Integer = CInt(Me.Width / 25)
+            Dim StepHeight As Integer = CInt(Me.Height / 25)
+            Dim StepWidth As Integer = CInt(Me.Width / 25)
             Dim s As New Size(0, 0)
-            Dim x As Integer = Me.Controls.Count
-            For y As Integer = 0 To x - 1
+            Dim ControlCount As Integer = Me.Controls.Count
+            For y As Integer = 0 To ControlCount - 1
                 Me.Controls(y).Hide()
             Next
             For c As Integer = 1 To 25
-                Me.Height = Me.Height - t
-                Me.Width = Me.Width - t1
+                Me.Height = Me.Height - StepHeight
+                Me.Width = Me.Width - StepWidth
                 Me.Refresh()
             Next
-            For xy As Integer = 0 To x - 1
-                Me.Controls(xy).Show()
+            For y As Integer = 0 To ControlCount - 1
+                Me.Controls(y).Show()
             Next
             Me.Hide()
             Me.Size = Fsize

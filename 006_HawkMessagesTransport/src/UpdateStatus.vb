@@ -11,11 +11,11 @@ Public Class UpdateStatus
     Public Sub UpdateMystatus(ByVal Status As UserStatus)
         MySelf.Status = Status
         Try
-            For Each kvp As IPAddress In ConnectedPeers.Values
+            For Each PeerIP As IPAddress In ConnectedPeers.Values
                 Try
                     Dim ClientSocket As New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
-                    Dim RemoteEP As New IPEndPoint(kvp, 7779)
-                    GiveUpdateMessage.Giveupdate(ClientSocket, kvp, RemoteEP)
+                    Dim RemoteEP As New IPEndPoint(PeerIP, 7779)
+                    GiveUpdateMessage.Giveupdate(ClientSocket, PeerIP, RemoteEP)
                     ClientSocket.Close()
                 Catch ex As Exception
                 End Try

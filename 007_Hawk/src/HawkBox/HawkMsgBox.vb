@@ -58,7 +58,7 @@ Public Class HawkMsgBox
         gp.AddPolygon(p)
         Me.Region = New Region(gp)
     End Sub
-    Private Sub SettingFrm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, HawkMsgBoxTitle.MouseMove
+    Private Sub HawkMsgBox_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, HawkMsgBoxTitle.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dim mousePos As Point = MousePosition
             mousePos.Offset(mouseOffset.X, mouseOffset.Y)
@@ -66,7 +66,7 @@ Public Class HawkMsgBox
         End If
     End Sub
 
-    Private Sub SettingFrm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, HawkMsgBoxTitle.MouseDown
+    Private Sub HawkMsgBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, HawkMsgBoxTitle.MouseDown
         mouseOffset = New Point(Left - MousePosition.X, Top - MousePosition.Y)
     End Sub
     Private Sub OKbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKbtn.Click

@@ -4,16 +4,16 @@ Public Class HawkThread
     'Creating a Thread Instance
     Private HawkThreadFunction As ThreadFunctionDelegate
     Private HawkProcessingThread As Thread
-    Private Hawk_startedValue As Boolean = False
+    Private Started As Boolean = False
     Public Sub New(ByRef HawkthreadMethod As ThreadFunctionDelegate)
         HawkThreadFunction = HawkthreadMethod
         HawkProcessingThread = New Thread(AddressOf ThreadFunction)
     End Sub
     Public Sub Start()
         'Start The Process
-        If (Hawk_startedValue <> True) Then
+        If (Started <> True) Then
             HawkProcessingThread.Start()
-            Hawk_startedValue = True
+            Started = True
         End If
     End Sub
     Private Sub ThreadFunction()

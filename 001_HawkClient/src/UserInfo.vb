@@ -58,7 +58,6 @@ Public Class UserInfo
     End Sub
     Public Overrides Function ToString() As String
         ' DisplayName must be set before ToString is called.
-        Dim DispString As String = String.Format("{0}'s User Info ", DisplayName.ToString())
-        Return DispString
+        Return String.Format("{0}'s User Info ", DisplayName.ToString())
     End Function
 End Class

@@ -1,25 +1,19 @@
 Imports Hawk.Client.ClientValues
 
 Public Class BuddyList
-    Private Shared BuddyName As String
-    Private Shared BuddyHost As String
-    Private Shared BuddyInfo As Hawk.Client.UserInfo
     Public Shared Event LogIn(ByVal info As Hawk.Client.UserInfo)
     Public Shared Event LogOut(ByVal info As Hawk.Client.UserInfo)
     Public Shared Event StatusChanged(ByVal info As Hawk.Client.UserInfo)
 
     Public Shared Sub UpdateBuddyList(ByVal info As Client.UserInfo)
-        BuddyName = info.DisplayName
-        BuddyHost = info.MachineName
-        BuddyInfo = info
         ' Any status other than Offline raises LogIn, so a status change from an online buddy
         ' is also reported as a sign-in.
-        If BuddyInfo.Status <> Hawk.Client.UserStatus.Offline Then
-            BuddyLogIn(BuddyHost, info)
+        If info.Status <> Hawk.Client.UserStatus.Offline Then
+            BuddyLogIn(info.MachineName, info)
             Exit Sub
         End If
-        If BuddyInfo.Status = Hawk.Client.UserStatus.Offline Then
-            BuddyLogOut(BuddyHost, info)
+        If info.Status = Hawk.Client.UserStatus.Offline Then
+            BuddyLogOut(info.MachineName, info)
             Exit Sub
         End If
     End Sub

@@ -147,14 +147,10 @@ Public Class FileTransferfrm
       CoreValues.CoreValue.ThreadContext.Send(AddressOf SetVisible, Me)
 
 
-      Dim stopWatch = New Stopwatch()
-
-
       ''Send File Thread
 
       sb = New FileStream(FileNamePath, FileMode.Open, FileAccess.Read)
       Dim filesize As Long = sb.Length
-      Dim loopcount As Double = 0.0
 
       ''*************************** Sending File**********************************
       While True
@@ -168,7 +164,6 @@ Public Class FileTransferfrm
 
         ReadBytes = sb.Read(SendingBuffer, 0, CurrentPacketLength)
         totalreadbytes += ReadBytes
-        loopcount += ReadBytes
         netstream.Write(SendingBuffer, 0, SendingBuffer.Length)
 
         Dim FormatedFileReadBytes = FileTransfer.FileSizeMethod.GetFileSize(totalreadbytes)
@@ -231,8 +226,7 @@ Public Class FileTransferfrm
         IO.Directory.CreateDirectory(Downloadpath)
       End If
 
-      Dim fileSavePath = CObj(SaveFilePath())
-      file = New FileStream(fileSavePath, FileMode.Create, FileAccess.Write)
+      file = New FileStream(SaveFilePath(), FileMode.Create, FileAccess.Write)
 
       System.Threading.Thread.Sleep(50)
 
@@ -300,17 +294,15 @@ Public Class FileTransferfrm
     If TransferSucces Then
       HawkBox.MsgBox.HawkMsgBox("File  Succesfully Received...", HawkBox.HawkMsgType.Information)
 
-      Dim showfile As String = SaveFilePath()
       Dim Info = New System.Diagnostics.ProcessStartInfo()
       Info.FileName = "explorer.exe"
-      Info.Arguments = "/select,""" & showfile & """"
+      Info.Arguments = "/select,""" & SaveFilePath() & """"
 
       System.Diagnostics.Process.Start(Info)
 
 
     Else
-      Dim deletefile As String = SaveFilePath()
-      System.IO.File.Delete(deletefile)
+      System.IO.File.Delete(SaveFilePath())
     End If
 
     Listener.Stop()

@@ -116,7 +116,7 @@ Public Class BuddyListControl
         ' The avatar is scaled into 32x32 at (3,3). The name starts at x 40, just past it.
         GrpxWrk.DrawImage(DisplayBmp, 3, 3, 32, 32)
         ' A status not listed here draws no icon.
-        Select Case CType(HawkUser.Status, Hawk.Client.UserStatus)
+        Select Case HawkUser.Status
             Case UserStatus.Online
                 GrpxWrk.DrawImage(My.Resources.online, HawkBuddy.Width - 21, 10, 18, 18)
             Case UserStatus.Busy

@@ -124,7 +124,6 @@ Public Class ChatWindowFrm
             Dim Fsize As Size = Me.Size
             Dim StepHeight As Integer = CInt(Me.Height / 25)
             Dim StepWidth As Integer = CInt(Me.Width / 25)
-            Dim s As New Size(0, 0)
             Dim ControlCount As Integer = Me.Controls.Count
             For y As Integer = 0 To ControlCount - 1
                 Me.Controls(y).Hide()
@@ -284,8 +283,7 @@ Public Class ChatWindowFrm
 
     Private Sub ScrnShareToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScrnShareToolStripButton.Click
         If buddyinfo.Status <> Client.UserStatus.Offline And ClientValues.MySelf.Status <> Client.UserStatus.Offline Then
-            Dim ping As Boolean = HawkPing.HawkPing(buddyIP, buddyinfo.MachineName)
-            If ping Then
+            If HawkPing.HawkPing(buddyIP, buddyinfo.MachineName) Then
                 ShareScreen.StartScreenPresenceService(buddyIP)
                 ScrnShareToolStripButton.Enabled = False
                 stopsrvc.Show()

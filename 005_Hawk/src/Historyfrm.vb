@@ -2,7 +2,6 @@ Imports Hawk.History
 Public Class Historyfrm
 
 #Region "Fields"
-    Private StatusDataSet As DataSet
     Private History As New DataRepository
 #End Region
 

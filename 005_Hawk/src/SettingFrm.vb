@@ -3,10 +3,7 @@ Imports Hawk.HawkBox
 
 'Hawk Setting window
 Public Class SettingFrm
-    'Folder for downloading files
-    Dim folderName As String
     Dim mouseOffset As Point
-    Dim HawkSettings As HawkSettings
     Dim GenSetting As GeneralSettings
     Dim PersSetting As PersonalSettings
     Dim ChatSetting As ChatSettings
@@ -251,11 +248,10 @@ Public Class SettingFrm
             ' down to 10 x 5, not to zero.
             h = (Me.Height / 25)
             w = (Me.Width / 25)
-            Dim s As Size = New Size(0, 0)
             Dim number_of_control As Integer = Me.Controls.Count
 
             ' A zero minimum size keeps the shrinking steps from being clamped by MinimumSize.
-            Me.MinimumSize() = s
+            Me.MinimumSize = New Size(0, 0)
 
             'Hide all the controls
             For i = 0 To number_of_control - 1

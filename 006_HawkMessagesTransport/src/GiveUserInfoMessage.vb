@@ -12,7 +12,7 @@ Public Class GiveUserInfoMessage
             Dim InfoMessage As New UserInfoMessage(RemoteIP, MyMachine.LocalIPAddress, MySelf)
             Dim serializeInfoMessage As Byte() = Serialize(InfoMessage)
 
-            Dim aee As Integer = ClientSocket.Send(serializeInfoMessage)
+            ClientSocket.Send(serializeInfoMessage)
         Catch ex As Exception
 
         End Try

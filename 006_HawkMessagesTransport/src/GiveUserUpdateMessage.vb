@@ -13,7 +13,7 @@ Public Class GiveUserUpdateMessage
             Dim serializeInfoMessage As Byte() = Serialize(InfoMessage)
             ClientSocket.Connect(RemoteEP)
 
-            Dim aee As Integer = ClientSocket.Send(serializeInfoMessage)
+            ClientSocket.Send(serializeInfoMessage)
         Catch ex As Exception
 
         End Try

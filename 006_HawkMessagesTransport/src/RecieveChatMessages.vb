@@ -16,24 +16,18 @@ Public Class RecieveChatMessages
 
 
     Public Shared Sub RecieveChatMessage(ByVal Message As ChatMessage)
-        Dim SenderName As String = Message.SenderName
-        Dim machinename As String = Message.Info.MachineName
         If CheckUserStatus(Message.Info) Then
             RaiseEvent ChatMessageRecieved(Message)
         End If
     End Sub
 
     Public Shared Sub ReceiveBuzzMessage(ByVal Message As BuzzMessage)
-        Dim SenderName As String = Message.SenderName
-        Dim machinename As String = Message.Info.MachineName
         If CheckUserStatus(Message.Info) Then
             RaiseEvent BuzzMessageRecieved(Message)
         End If
     End Sub
 
     Public Shared Sub FileinviteMessage(ByVal Message As FileInviteMessage)
-        Dim SenderName As String = Message.SenderName
-        Dim machinename As String = Message.Info.MachineName
         If CheckUserStatus(Message.Info) Then
             RaiseEvent FileInviteRecieved(Message)
         End If
@@ -41,16 +35,12 @@ Public Class RecieveChatMessages
     End Sub
 
     Public Shared Sub FileInviteRplyMessage(ByVal Message As FileInviteRplyMessage)
-        Dim SenderName As String = Message.SenderName
-        Dim machinename As String = Message.Info.MachineName
         If CheckUserStatus(Message.Info) Then
             RaiseEvent FileInviteRplyRecieved(Message)
         End If
 
     End Sub
     Public Shared Sub FileTransferCancelMessage(ByVal Message As FileTransferCancelMessage)
-        Dim SenderName As String = Message.SenderName
-        Dim machinename As String = Message.Info.MachineName
         If CheckUserStatus(Message.Info) Then
             RaiseEvent FileTransferCancel(Message)
         End If
@@ -65,7 +55,6 @@ Public Class RecieveChatMessages
         If UserInfo.Status <> UserStatus.Offline Then
             If Not ClientValues.Buddylist.ContainsKey(BuddyString) Then
                 UpdateBuddyList(UserInfo)
-                status = True
             End If
             status = True
         Else

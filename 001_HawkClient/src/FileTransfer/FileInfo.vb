@@ -53,8 +53,7 @@ Public Class FileInfo
     End Sub
     Public Overrides Function ToString() As String
         ' FileName must be set before ToString is called.
-        Dim dispString As String = String.Format("{0} File Info ", FileName.ToString())
-        Return dispString
+        Return String.Format("{0} File Info ", FileName.ToString())
     End Function
 End Class
 End Namespace

@@ -8,7 +8,7 @@ Public Class LocalMachine
     ''' </summary>
     Public ReadOnly Property DisplayName() As String
         Get
-            Dim dirEntry As New DirectoryServices.DirectoryEntry("WinNT://" & MachineName.ToString & "/" & UserName)
+            Dim dirEntry As New DirectoryServices.DirectoryEntry("WinNT://" & MachineName & "/" & UserName)
             Dim fullName As String = dirEntry.Properties("FullName").Value.ToString
             If fullName = "" Then
                 Return UserName
@@ -38,8 +38,7 @@ Public Class LocalMachine
     ''' </summary>
     Public ReadOnly Property LocalIPAddress() As IPAddress
         Get
-            Dim localIP As IPAddress = Hawk.NetworkUtilities.NetworkUtility.GetLocalIPAddress()
-            Return localIP
+            Return Hawk.NetworkUtilities.NetworkUtility.GetLocalIPAddress()
         End Get
     End Property
     ''' <summary>
@@ -53,14 +52,12 @@ Public Class LocalMachine
             PPort = value
         End Set
     End Property
-    Private PresEP As IPEndPoint
     ''' <summary>
     '''Get PresenceProtocalIdentification
     ''' </summary>
     Public ReadOnly Property PresEndpoint() As IPEndPoint
         Get
-            PresEP = New IPEndPoint(LocalIPAddress, PresPort)
-            Return PresEP
+            Return New IPEndPoint(LocalIPAddress, PresPort)
         End Get
     End Property
     ''' <summary>
@@ -74,14 +71,12 @@ Public Class LocalMachine
             CPort = value
         End Set
     End Property
-    Private ChatEP As IPEndPoint
     ''' <summary>
     '''Get Chat Protocal Identification
     ''' </summary>
     Public ReadOnly Property ChatEndpoint() As IPEndPoint
         Get
-            ChatEP = New IPEndPoint(LocalIPAddress, ChatPort)
-            Return ChatEP
+            Return New IPEndPoint(LocalIPAddress, ChatPort)
         End Get
     End Property
 End Class

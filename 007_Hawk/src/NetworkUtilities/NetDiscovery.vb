@@ -2,14 +2,12 @@ Namespace NetworkUtilities
 Public Class NetDiscovery
     Dim HawkMachine As New LocalMachine
     Dim NetworkMachines As New List(Of String)
-    Dim NetworkCompList As New List(Of String)
     ''' <summary>
     ''' Get all neighbooring machines on the current network
     ''' </summary>
     Public ReadOnly Property Neighbours() As List(Of String)
         Get
-            NetworkCompList = NetworkMachineList()
-            Return NetworkCompList
+            Return NetworkMachineList()
         End Get
     End Property
     ''' <summary>
@@ -39,8 +37,6 @@ Public Class NetDiscovery
 
         Catch ex As Exception
             Hawk.HawkBox.MsgBox.HawkMsgBox("Error While Reading Networks Directories", HawkBox.HawkMsgType.Exclamation)
-        Finally
-            oHost = Nothing
         End Try
         Return NetworkMachines
     End Function

@@ -7,8 +7,7 @@ Public Class NetworkUtility
     ''' Get the IP address of this machine.
     ''' </summary>
     Public Shared Function GetLocalIPAddress() As IPAddress
-        Dim localIP As IPAddress = GetLocalIPAddresses().FirstOrDefault
-        Return localIP
+        Return GetLocalIPAddresses().FirstOrDefault
     End Function
 
     Public Shared Function GetLocalIPAddresses() As IEnumerable(Of IPAddress)

@@ -21,8 +21,7 @@ Public Class SerializationHelper
         Dim stream As New IO.MemoryStream(data)
         Dim formatter As New BinaryFormatter
         stream.Position = 0
-        Dim ObjectItem As Object = formatter.Deserialize(stream)
-        Return ObjectItem
+        Return formatter.Deserialize(stream)
     End Function
 End Class
 End Namespace

@@ -77,16 +77,12 @@ Public Class GUIContext
                 Dim HwIcon As System.Windows.Forms.NotifyIcon = Mainfrm.HawkNotifyIcon
                 HwIcon.Visible = True
                 HwIcon.ShowBalloonTip(250, "Hawk LAN Messenger", UserName + " is now Online on " + Host, System.Windows.Forms.ToolTipIcon.Info)
-
-                HwIcon = Nothing
             End If
         ElseIf BuddyInfo.Status = UserStatus.Offline Then
             If Settings.SettingsProvider.Current.Settings.GeneralSettings.ShowPopups = True Then
                 Dim HwIcon As System.Windows.Forms.NotifyIcon = Mainfrm.HawkNotifyIcon
                 HwIcon.Visible = True
                 HwIcon.ShowBalloonTip(250, "Hawk LAN Messenger", UserName + " is now Offline from " + Host, System.Windows.Forms.ToolTipIcon.Info)
-
-                HwIcon = Nothing
             End If
         End If
     End Sub
@@ -142,8 +138,6 @@ Public Class GUIContext
                 Dim HwIcon As System.Windows.Forms.NotifyIcon = Mainfrm.HawkNotifyIcon
                 ' Only the first character of the message is shown, followed by dots.
                 HwIcon.ShowBalloonTip(1000, "New Message From " + DisplayName, ChatMessg.Message(0) + "..............", ToolTipIcon.Info)
-
-                HwIcon = Nothing
 
             End If
 
@@ -221,7 +215,6 @@ Public Class GUIContext
     Private Shared Sub FileInviteMessage(ByVal FileInvtMesg As FileInviteMessage)
 
         Dim UserName = FileInvtMesg.SenderName
-        Dim Host = FileInvtMesg.Info.MachineName
         Dim Info As IUserInfo = FileInvtMesg.Info
         Dim FileInfo As IFileInfo = FileInvtMesg.FileInfo
         Dim FileName = FileInvtMesg.FileInfo.FileName
@@ -230,9 +223,7 @@ Public Class GUIContext
 
         Dim FileInviteMessg As New SendFileInviteRplyMessage
 
-        Dim MsgTtle As String
         Dim MessageText As String = UserName + " Sending.... " + FileName + vbCrLf + "File Size " + FileSize + vbCrLf + "Accept to Receive File "
-        MsgTtle = "File Transfer Invitation"
         ' Only Yes accepts. Any other result sends a decline.
         Dim ReplyMessageAction As DialogResult = CType(HawkBox.MsgBox.HawkMsgBox(MessageText, HawkMsgType.YesNo), DialogResult)
 
@@ -248,8 +239,6 @@ Public Class GUIContext
     End Sub
     Private Shared Sub FileInviteRplyMessage(ByVal FileInvtRplyMesg As FileInviteRplyMessage)
 
-        Dim UserName = FileInvtRplyMesg.SenderName
-        Dim Host = FileInvtRplyMesg.Info.MachineName
         Dim Info As IUserInfo = FileInvtRplyMesg.Info
         Dim FileInfo As IFileInfo = FileInvtRplyMesg.FileInfo
         Dim FileName = FileInvtRplyMesg.FileInfo.FileName
@@ -277,8 +266,6 @@ Public Class GUIContext
 
     Private Shared Sub FileTransferCancelMessage(ByVal FileTransferCancelMesg As FileTransferCancelMessage)
 
-        Dim UserName = FileTransferCancelMesg.SenderName
-        Dim Host = FileTransferCancelMesg.Info.MachineName
         Dim FileName = FileTransferCancelMesg.FileInfo.FileName
         Dim FileTranswind As FileTransferfrm = FileTransfer.FileTransferHandler.FileTransferWindow.Item(FileName)
         ' Exceptions from cancelling or closing the window are caught and dropped, so they never

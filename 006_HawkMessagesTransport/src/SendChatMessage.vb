@@ -11,10 +11,7 @@ Imports Hawk.HawkBox.MsgBox
 Public Class SendChatMessage
     Dim ChatSocket As Socket
 
-    ''' <summary>
-    ''' No return type is declared, so the Boolean result comes back as Object.
-    ''' </summary>
-    Public Function SendChatMessage(ByVal RemoteIP As IPAddress, ByVal RemoteEP As IPEndPoint, ByVal ChatMessage As String)
+    Public Function SendChatMessage(ByVal RemoteIP As IPAddress, ByVal RemoteEP As IPEndPoint, ByVal ChatMessage As String) As Boolean
         Dim MsgResponse As Boolean = False
 
         Try
